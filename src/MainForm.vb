@@ -729,7 +729,9 @@ Finish:
         txtInputFile.Text = szNewFilePath
         ManualFileLocationRefresh()
         ClearAnalysisData()
-        FilePreview.ShowDialog()
+        If cbLoadAndPreview.Checked Then
+            FilePreview.ShowDialog()
+        End If
     End Function
     Function DisplayAbout()
         MsgBox("Flat File Modifier v" & CurrentVersion & vbNewLine & vbNewLine & _

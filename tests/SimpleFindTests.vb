@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports Xunit
 
 Public Class SimpleFindTests
@@ -14,7 +15,58 @@ Public Class SimpleFindTests
                    Assert.Equal(IO.Path.Combine(IO.Path.GetDirectoryName(input), "in_MOD.csv"), main.txtInputFile.Text)
                End Sub)
         Assert.Equal({"a+b-c", "x"}, Output(input))
-        Assert.StartsWith("File Sucessfully Modified.", Messages(0))
+        Assert.Contains("File Sucessfully Modified.", Messages(0))
         Assert.Contains("1:  a+b-c", previewed)
+    End Sub
+
+    <Fact>
+    Public Sub PreviewOfNewFileOpensOnlyWhileItsBoxIsChecked()
+        Dim input = NewInput("a")
+        Ui.Run(Sub(main)
+                   main.txtInputFile.Text = input
+                   main.txtSimpleFind.Text = "a"
+                   main.txtSimpleReplaceWith.Text = "b"
+                   main.cbLoadAndPreview.Checked = False
+                   Expect(Ok())
+                   main.btSimpleExecute.PerformClick()
+                   Assert.Equal(IO.Path.Combine(IO.Path.GetDirectoryName(input), "in_MOD.csv"), main.txtInputFile.Text)
+                   main.cbLoadAndPreview.Checked = True
+                   Expect(Ok(), Preview(Sub(p) Assert.Contains("in_MOD", p.txtFileNameDisplay.Text)))
+                   main.btSimpleExecute.PerformClick()
+               End Sub)
+        Assert.Equal({"b"}, Output(input))
+        Assert.Equal(2, Messages.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EachActionOnRowsWithOneSeveralAndNoMatchesNumbersLaterOutputs()
+        Dim input = NewInput("x-y", "a-b-c", "abc")
+        Ui.Run(Sub(main)
+                   main.cbLoadAndPreview.Checked = False
+                   main.txtSimpleFind.Text = "-"
+                   main.txtSimpleReplaceWith.Text = "+"
+                   For action = 0 To 3
+                       Find(Of ComboBox)(main, "cbSimpleAction").SelectedIndex = action
+                       main.txtInputFile.Text = input
+                       Expect(Ok())
+                       main.btSimpleExecute.PerformClick()
+                   Next
+               End Sub)
+        Assert.Equal({"x+y", "a+b-c", "abc"}, Output(input))
+        Assert.Equal({"x+y", "a+b+c", "abc"}, Output(input, "_MOD_1"))
+        Assert.Equal({"abc"}, Output(input, "_MOD_2"))
+        Assert.Equal({"x-y", "a-b-c"}, Output(input, "_MOD_3"))
+    End Sub
+
+    <Fact>
+    Public Sub EmptyFindIsRefusedAndWritesNothing()
+        Dim input = NewInput("a")
+        Ui.Run(Sub(main)
+                   main.txtInputFile.Text = input
+                   Expect(Ok())
+                   main.btSimpleExecute.PerformClick()
+               End Sub)
+        Assert.Contains("Please enter a search string and try again.", Messages(0))
+        Assert.Equal({"in.csv"}, IO.Directory.GetFiles(IO.Path.GetDirectoryName(input)).Select(AddressOf IO.Path.GetFileName))
     End Sub
 End Class

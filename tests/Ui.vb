@@ -19,7 +19,7 @@ Friend Module Ui
     Private ReadOnly Answered As New HashSet(Of Form)
     Private ReadOnly Unexpected As New List(Of String)
     Private ReadOnly Errors As New List(Of Exception)
-    ''' <summary>The text of each message box shown during the test, in order.</summary>
+    ''' <summary>The title and text of each message box shown during the test, in order.</summary>
     Friend ReadOnly Messages As New List(Of String)
 
     Sub New()
@@ -88,7 +88,7 @@ Friend Module Ui
                End Function
     End Function
 
-    ''' <summary>Acts on a dialog of type T once it is ready, then closes it.</summary>
+    ''' <summary>Acts on a dialog of type T once it is ready, then closes it if the act did not.</summary>
     Function Dialog(Of T As Form)(ByVal act As Action(Of T), Optional ByVal ready As Func(Of T, Boolean) = Nothing) As Func(Of Form, Boolean)
         Return Function(f)
                    Dim form = TryCast(f, T)
@@ -99,7 +99,7 @@ Friend Module Ui
                    If ready IsNot Nothing AndAlso Not ready(form) Then Return False
                    Return Later(f, Sub()
                                        act(form)
-                                       form.Close()
+                                       If form.Visible Then form.Close()
                                    End Sub)
                End Function
     End Function
@@ -121,6 +121,16 @@ Friend Module Ui
     ''' <summary>The lines of the file the program wrote beside the input.</summary>
     Function Output(ByVal input As String, Optional ByVal suffix As String = "_MOD") As String()
         Return IO.File.ReadAllLines(Path.Combine(Path.GetDirectoryName(input), "in" & suffix & ".csv"))
+    End Function
+
+    ''' <summary>Raises a control's event the way its own input would, through its On... method.</summary>
+    Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal args As EventArgs)
+        target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>A control the form keeps Private, found by name.</summary>
+    Function Find(Of T As Control)(ByVal main As MainForm, ByVal name As String) As T
+        Return DirectCast(main.Controls.Find(name, True)(0), T)
     End Function
 
     Private Function Later(ByVal f As Form, ByVal act As Action) As Boolean
@@ -146,7 +156,7 @@ Friend Module Ui
             ElseIf Answers.Peek()(f) Then
                 Answers.Dequeue()
                 Answered.Add(f)
-                If message IsNot Nothing Then Messages.Add(shown)
+                If message IsNot Nothing Then Messages.Add(f.Text & ": " & shown)
             End If
         Next
     End Sub
