@@ -808,13 +808,15 @@ Finish:
             lngCurrentRow = lngCurrentRow + 1
             System.Windows.Forms.Application.DoEvents()
         End While
+        ' Closed before the maximum is set: lowering it below the value refreshes the preview again
+        ' through nudHeaderRows_ValueChanged, which opens file number 1 anew.
+        FileClose(1)
         'Set the maximum number of rows that can be removed so the user
         'cannot try to remove more headers than exist in the file
         nudHeaderRows.Maximum = lngCurrentRow
         'Scroll to the top of the file
         txtHeaderPreview.SelectionStart = 0
         txtHeaderPreview.ScrollToCaret()
-        FileClose(1)
         EnableHeaderModificationControls()
     End Function
     Function DisableHeaderModificationControls()

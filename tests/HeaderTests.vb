@@ -1,0 +1,51 @@
+Imports Xunit
+
+Public Class HeaderTests
+    <Fact>
+    Public Sub ExecuteSkipsRowsAndWritesNewHeaderFirst()
+        Dim input = NewInput("h1", "h2", "r1", "r2")
+        Ui.Run(Sub(main)
+                   main.cbLoadAndPreview.Checked = False
+                   main.TabControl1.SelectedTab = main.tabHeader
+                   main.txtInputFile.Text = input
+                   main.nudHeaderRows.Value = 2
+                   main.txtReplaceHeader.Text = "ID,NAME"
+                   Assert.Equal("h1|h2|ID,NAME|r1|r2|", main.txtHeaderPreview.Text.Replace(vbCr, "").Replace(vbLf, "|"))
+                   Expect(Ok())
+                   main.btSimpleExecute.PerformClick()
+               End Sub)
+        Assert.Equal({"ID,NAME", "r1", "r2"}, Output(input))
+    End Sub
+
+    <Fact>
+    Public Sub ZeroRowsPutsHeaderBeforeFirstLine()
+        Dim input = NewInput("r1", "r2")
+        Ui.Run(Sub(main)
+                   main.cbLoadAndPreview.Checked = False
+                   main.TabControl1.SelectedTab = main.tabHeader
+                   main.txtInputFile.Text = input
+                   main.txtReplaceHeader.Text = "ID"
+                   Assert.Equal("ID|r1|r2|", main.txtHeaderPreview.Text.Replace(vbCr, "").Replace(vbLf, "|"))
+                   Expect(Ok())
+                   main.btSimpleExecute.PerformClick()
+               End Sub)
+        Assert.Equal({"ID", "r1", "r2"}, Output(input))
+    End Sub
+
+    <Fact>
+    Public Sub ShorterNewFileLowersRowsToRemoveWithoutError()
+        Dim input = NewInput("h1", "h2", "h3", "r1")
+        Ui.Run(Sub(main)
+                   main.cbLoadAndPreview.Checked = False
+                   main.TabControl1.SelectedTab = main.tabHeader
+                   main.txtInputFile.Text = input
+                   main.nudHeaderRows.Value = 3
+                   Expect(Ok())
+                   main.btSimpleExecute.PerformClick()
+                   ' The new file, now the input, has one row: editing the header rereads it.
+                   main.txtReplaceHeader.Text = "ID"
+                   Assert.Equal(1D, main.nudHeaderRows.Value)
+                   Assert.Equal("r1|ID|", main.txtHeaderPreview.Text.Replace(vbCr, "").Replace(vbLf, "|"))
+               End Sub)
+    End Sub
+End Class
