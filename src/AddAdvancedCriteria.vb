@@ -2,7 +2,9 @@ Public Class AddAdvancedCriteria
 
 
     Private Sub btAddCriteriaCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddCriteriaCancel.Click
-        Me.Hide()
+        ' Close ends ShowDialog and keeps the form for the next opening, as Hide does; under Mono,
+        ' Hide would leave MainForm disabled.
+        Me.Close()
     End Sub
 
     Private Sub btAddCriteriaAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddCriteriaAdd.Click

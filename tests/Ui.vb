@@ -133,8 +133,13 @@ Friend Module Ui
         Return DirectCast(main.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>Runs the answer from the window's own message loop; once it has run, the window
+    ''' may be answered again when it is shown again.</summary>
     Private Function Later(ByVal f As Form, ByVal act As Action) As Boolean
-        f.BeginInvoke(act)
+        f.BeginInvoke(Sub()
+                          act()
+                          Answered.Remove(f)
+                      End Sub)
         Return True
     End Function
 
@@ -143,8 +148,10 @@ Friend Module Ui
     End Function
 
     Private Sub AnswerOpenWindows(ByVal sender As Object, ByVal e As EventArgs)
-        Answered.RemoveWhere(Function(f) Not f.Visible)
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+        ' Mono leaves a dialog out of OpenForms when it is shown again after Hide, so the program's
+        ' own dialogs are also looked up through My.Forms.
+        Dim forms = Global.FileModifier3.My.MyProject.Forms
+        For Each f In Application.OpenForms.Cast(Of Form)().Union({forms.m_FilePreview, forms.m_AddAdvancedCriteria}).Where(Function(x) x IsNot Nothing).ToList()
             If Not f.Modal Or Not f.Visible Or Answered.Contains(f) Then Continue For
             ' Mono's message box keeps its message in this field.
             Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
