@@ -85,10 +85,8 @@ Public Class AdvancedFindTests
         Dim input = NewInput("a", "xa a", "z")
         Ui.Run(Sub(main)
                    main.cbLoadAndPreview.Checked = False
-                   main.txtInputFile.Text = input
                    AddPairs(main, "a", "b", "b", "c")
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Execute(main, input)
                End Sub)
         Assert.Equal({"c", "xc a", "z"}, Output(input))
     End Sub
@@ -101,14 +99,11 @@ Public Class AdvancedFindTests
                    AddPairs(main, "a", "A", "b", "B")
                    For action = 1 To 3
                        Find(Of ComboBox)(main, "cbAdvancedAction").SelectedIndex = action
-                       main.txtInputFile.Text = input
-                       Expect(Ok())
-                       main.btSimpleExecute.PerformClick()
+                       Execute(main, input)
                    Next
                    main.lbAdvancedFind.Items.Clear()
                    main.lbAdvancedReplace.Items.Clear()
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Execute(main, input)
                End Sub)
         Assert.Equal({"A-B-A", "B", "z"}, Output(input))
         Assert.Equal({"z"}, Output(input, "_MOD_1"))

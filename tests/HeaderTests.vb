@@ -10,9 +10,8 @@ Public Class HeaderTests
                    main.txtInputFile.Text = input
                    main.nudHeaderRows.Value = 2
                    main.txtReplaceHeader.Text = "ID,NAME"
-                   Assert.Equal("h1|h2|ID,NAME|r1|r2|", main.txtHeaderPreview.Text.Replace(vbCr, "").Replace(vbLf, "|"))
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Assert.Equal("h1|h2|ID,NAME|r1|r2|", Rows(main.txtHeaderPreview.Text))
+                   Execute(main, input)
                End Sub)
         Assert.Equal({"ID,NAME", "r1", "r2"}, Output(input))
     End Sub
@@ -25,9 +24,8 @@ Public Class HeaderTests
                    main.TabControl1.SelectedTab = main.tabHeader
                    main.txtInputFile.Text = input
                    main.txtReplaceHeader.Text = "ID"
-                   Assert.Equal("ID|r1|r2|", main.txtHeaderPreview.Text.Replace(vbCr, "").Replace(vbLf, "|"))
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Assert.Equal("ID|r1|r2|", Rows(main.txtHeaderPreview.Text))
+                   Execute(main, input)
                End Sub)
         Assert.Equal({"ID", "r1", "r2"}, Output(input))
     End Sub
@@ -40,12 +38,11 @@ Public Class HeaderTests
                    main.TabControl1.SelectedTab = main.tabHeader
                    main.txtInputFile.Text = input
                    main.nudHeaderRows.Value = 3
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Execute(main, input)
                    ' The new file, now the input, has one row: editing the header rereads it.
                    main.txtReplaceHeader.Text = "ID"
                    Assert.Equal(1D, main.nudHeaderRows.Value)
-                   Assert.Equal("r1|ID|", main.txtHeaderPreview.Text.Replace(vbCr, "").Replace(vbLf, "|"))
+                   Assert.Equal("r1|ID|", Rows(main.txtHeaderPreview.Text))
                End Sub)
     End Sub
 End Class

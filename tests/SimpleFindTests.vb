@@ -23,12 +23,10 @@ Public Class SimpleFindTests
     Public Sub PreviewOfNewFileOpensOnlyWhileItsBoxIsChecked()
         Dim input = NewInput("a")
         Ui.Run(Sub(main)
-                   main.txtInputFile.Text = input
                    main.txtSimpleFind.Text = "a"
                    main.txtSimpleReplaceWith.Text = "b"
                    main.cbLoadAndPreview.Checked = False
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Execute(main, input)
                    Assert.Equal(IO.Path.Combine(IO.Path.GetDirectoryName(input), "in_MOD.csv"), main.txtInputFile.Text)
                    main.cbLoadAndPreview.Checked = True
                    Expect(Ok(), Preview(Sub(p) Assert.Contains("in_MOD", p.txtFileNameDisplay.Text)))
@@ -47,9 +45,7 @@ Public Class SimpleFindTests
                    main.txtSimpleReplaceWith.Text = "+"
                    For action = 0 To 3
                        Find(Of ComboBox)(main, "cbSimpleAction").SelectedIndex = action
-                       main.txtInputFile.Text = input
-                       Expect(Ok())
-                       main.btSimpleExecute.PerformClick()
+                       Execute(main, input)
                    Next
                End Sub)
         Assert.Equal({"x+y", "a+b-c", "abc"}, Output(input))
@@ -62,9 +58,7 @@ Public Class SimpleFindTests
     Public Sub EmptyFindIsRefusedAndWritesNothing()
         Dim input = NewInput("a")
         Ui.Run(Sub(main)
-                   main.txtInputFile.Text = input
-                   Expect(Ok())
-                   main.btSimpleExecute.PerformClick()
+                   Execute(main, input)
                End Sub)
         Assert.Contains("Please enter a search string and try again.", Messages(0))
         Assert.Equal({"in.csv"}, IO.Directory.GetFiles(IO.Path.GetDirectoryName(input)).Select(AddressOf IO.Path.GetFileName))

@@ -123,6 +123,18 @@ Friend Module Ui
         Return IO.File.ReadAllLines(Path.Combine(Path.GetDirectoryName(input), "in" & suffix & ".csv"))
     End Function
 
+    ''' <summary>Types the input path, presses Execute and answers the success message.</summary>
+    Sub Execute(ByVal main As MainForm, ByVal input As String)
+        main.txtInputFile.Text = input
+        Expect(Ok())
+        main.btSimpleExecute.PerformClick()
+    End Sub
+
+    ''' <summary>The rows of a text box, each ended by "|".</summary>
+    Function Rows(ByVal text As String) As String
+        Return text.Replace(vbCr, "").Replace(vbLf, "|")
+    End Function
+
     ''' <summary>Raises a control's event the way its own input would, through its On... method.</summary>
     Sub Raise(ByVal target As Object, ByVal onMethod As String, ByVal args As EventArgs)
         target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {args})
