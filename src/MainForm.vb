@@ -36,6 +36,9 @@ Public Class MainForm
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
             If ManualFileLocationRefresh() = False Then
                 MsgBox("The file specified is not valid, please specify the fully qualified path of the file, or use the browse button to locate the file.")
+            Else
+                ' As after browsing, a valid file rereads its first lines into the header preview.
+                RefreshHeaderPreview()
             End If
         End If
     End Sub

@@ -14,7 +14,7 @@ Public Class InputAndStatisticsTests
     End Sub
 
     <Fact>
-    Public Sub TypedPathThatDoesNotExistIsRefusedAndBoxGoesBack()
+    Public Sub TypedPathIsTakenOnEnterOrRefusedAndBoxGoesBack()
         Dim input = NewInput("r1")
         Dim enter As New KeyPressEventArgs(ChrW(13))
         Ui.Run(Sub(main)
@@ -24,6 +24,7 @@ Public Class InputAndStatisticsTests
                    Assert.Equal("Please select a file", main.txtInputFile.Text)
                    main.txtInputFile.Text = input
                    Raise(main.txtInputFile, "OnKeyPress", enter)
+                   Assert.Equal("r1|", Rows(main.txtHeaderPreview.Text))
                    main.txtInputFile.Text = input & ".missing"
                    Expect(Ok())
                    Raise(main.txtInputFile, "OnKeyPress", enter)
