@@ -160,10 +160,7 @@ Friend Module Ui
     End Function
 
     Private Sub AnswerOpenWindows(ByVal sender As Object, ByVal e As EventArgs)
-        ' Mono leaves a dialog out of OpenForms when it is shown again after Hide, so the program's
-        ' own dialogs are also looked up through My.Forms.
-        Dim forms = Global.FileModifier3.My.MyProject.Forms
-        For Each f In Application.OpenForms.Cast(Of Form)().Union({forms.m_FilePreview, forms.m_AddAdvancedCriteria}).Where(Function(x) x IsNot Nothing).ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Or Not f.Visible Or Answered.Contains(f) Then Continue For
             ' Mono's message box keeps its message in this field.
             Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
