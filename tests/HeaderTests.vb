@@ -1,13 +1,18 @@
 Imports Xunit
 
 Public Class HeaderTests
+    ''' <summary>Turns the new file's preview off, types the input path and opens the header tab.</summary>
+    Private Shared Sub OpenHeaderTab(ByVal main As MainForm, ByVal input As String)
+        main.cbLoadAndPreview.Checked = False
+        main.TabControl1.SelectedTab = main.tabHeader
+        main.txtInputFile.Text = input
+    End Sub
+
     <Fact>
     Public Sub ExecuteSkipsRowsAndWritesNewHeaderFirst()
         Dim input = NewInput("h1", "h2", "r1", "r2")
         Ui.Run(Sub(main)
-                   main.cbLoadAndPreview.Checked = False
-                   main.TabControl1.SelectedTab = main.tabHeader
-                   main.txtInputFile.Text = input
+                   OpenHeaderTab(main, input)
                    main.nudHeaderRows.Value = 2
                    main.txtReplaceHeader.Text = "ID,NAME"
                    Assert.Equal("h1|h2|ID,NAME|r1|r2|", Rows(main.txtHeaderPreview.Text))
@@ -20,9 +25,7 @@ Public Class HeaderTests
     Public Sub ZeroRowsPutsHeaderBeforeFirstLine()
         Dim input = NewInput("r1", "r2")
         Ui.Run(Sub(main)
-                   main.cbLoadAndPreview.Checked = False
-                   main.TabControl1.SelectedTab = main.tabHeader
-                   main.txtInputFile.Text = input
+                   OpenHeaderTab(main, input)
                    main.txtReplaceHeader.Text = "ID"
                    Assert.Equal("ID|r1|r2|", Rows(main.txtHeaderPreview.Text))
                    Execute(main, input)
@@ -34,9 +37,7 @@ Public Class HeaderTests
     Public Sub ShorterNewFileLowersRowsToRemoveWithoutError()
         Dim input = NewInput("h1", "h2", "h3", "r1")
         Ui.Run(Sub(main)
-                   main.cbLoadAndPreview.Checked = False
-                   main.TabControl1.SelectedTab = main.tabHeader
-                   main.txtInputFile.Text = input
+                   OpenHeaderTab(main, input)
                    main.nudHeaderRows.Value = 3
                    Execute(main, input)
                    ' The new file, now the input, has one row: editing the header rereads it.
