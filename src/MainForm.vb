@@ -24,8 +24,8 @@ Public Class MainForm
     ''' The exit menu has been clicked, close the application
     ''' </summary>
     Private Sub menuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuExit.Click
-        ' End stops the process at once. FormClosing, and with it ShutdownApplication, does not
-        ' run on this path.
+        ' End stops the process at once and FormClosing does not run, so ExitApplication hides the
+        ' tray icon through ShutdownApplication first.
         ExitApplication()
     End Sub
     Private Sub bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBrowse.Click
@@ -253,6 +253,7 @@ Public Class MainForm
     ''' </summary>
     ''' <remarks>Added v3.0.0 - #1</remarks>
     Function ExitApplication()
+        ShutdownApplication()
         'End the application
         End
     End Function
