@@ -35,30 +35,33 @@ Public Class FilePreview
 
             'Open file and read lines based on specified number of rows
             FileOpen(1, sFilenameToRead, OpenMode.Input, OpenAccess.Default)
-            Do While Not EOF(1) And iLineCount < iNumRowsToDisplay
-                sCurrentLine = LineInput(1)
-                ' Set before incrementing, so Value runs from 0 to count-1 and stays within
-                ' Maximum.
-                pgPreviewStatus.Value = iLineCount 'Increment progress bar
+            ' Finally closes file number 1 even when a read fails, so later opens of it still work.
+            Try
+                Do While Not EOF(1) And iLineCount < iNumRowsToDisplay
+                    sCurrentLine = LineInput(1)
+                    ' Set before incrementing, so Value runs from 0 to count-1 and stays within
+                    ' Maximum.
+                    pgPreviewStatus.Value = iLineCount 'Increment progress bar
 
-                'Add line numbers if required
-                If cbRowNumbers.Checked = True Then
-                    txtPreview.AppendText((iLineCount + 1) & ":  " & sCurrentLine & vbNewLine)
-                Else
-                    txtPreview.AppendText(sCurrentLine & vbNewLine)
-                End If
+                    'Add line numbers if required
+                    If cbRowNumbers.Checked = True Then
+                        txtPreview.AppendText((iLineCount + 1) & ":  " & sCurrentLine & vbNewLine)
+                    Else
+                        txtPreview.AppendText(sCurrentLine & vbNewLine)
+                    End If
 
-                iLineCount = iLineCount + 1
-                ' Lets the text box and progress bar repaint between lines.
-                Application.DoEvents()
+                    iLineCount = iLineCount + 1
+                    ' Lets the text box and progress bar repaint between lines.
+                    Application.DoEvents()
 
-            Loop
+                Loop
+            Finally
+                'Close file
+                FileClose(1)
+            End Try
             ' Appending leaves the caret at the end, so move it back to the first line.
             txtPreview.SelectionStart = 0
             txtPreview.ScrollToCaret()
-
-            'Close file
-            FileClose(1)
 
             pgPreviewStatus.Value = 0
             btRefreshPreview.Enabled = True
@@ -67,10 +70,11 @@ Public Class FilePreview
     End Function
 
     ''' <summary>
-    ''' IsNumeric also accepts decimal and signed values.
+    ''' IsNumeric also accepts decimal and signed values, so the count is also held to what the
+    ''' progress bar's Maximum takes: 0 up to Integer.MaxValue.
     ''' </summary>
     Function CheckRowCount() As Boolean
-        CheckRowCount = IsNumeric(txtRowCount.Text)
+        CheckRowCount = IsNumeric(txtRowCount.Text) AndAlso CDbl(txtRowCount.Text) >= 0 AndAlso CDbl(txtRowCount.Text) <= Integer.MaxValue
     End Function
 
 

@@ -395,8 +395,8 @@ LogErr:
     End Function
     Function AnalyzeFile()
         ' The count starts at 1 for the line read before the loops, then adds one for each further
-        ' line. A 3-line file gives 1 + 2 = 3. The file needs at least one line for that first
-        ' read.
+        ' line. A 3-line file gives 1 + 2 = 3. An empty file has no line for that first read and
+        ' counts 0.
         Dim lngRowCount As Long
         Dim decFileSizeString As String
         Dim FInfo As FileInfo
@@ -426,7 +426,7 @@ LogErr:
             'Open the file
             FileOpen(1, szFilePath, OpenMode.Input)
             'Then skip the first header row
-            LineInput(1)
+            If EOF(1) Then lngRowCount = 0 Else LineInput(1)
             'If high performance mode is enabled, don't call the doevents
             'function allowing all processor power to be utilized for the 
             'analysis.  This increases performance dramatically.  DoEvents is disabled until
@@ -575,7 +575,7 @@ CreateErr:
             FileCount = 1
             Do While FileExists(FilePathTemp & FileNameTemp)
                 'Add file append to filename
-                FileNameTemp = Mid(FileName, 1, Len(FileName) - 4) & "_" & FileCount & "." & Microsoft.VisualBasic.Right(FileName, 3)
+                FileNameTemp = System.IO.Path.GetFileNameWithoutExtension(FileName) & "_" & FileCount & System.IO.Path.GetExtension(FileName)
                 FileCount = FileCount + 1
             Loop
             GetNextFileName = FilePathTemp & FileNameTemp
@@ -707,7 +707,9 @@ CreateErr:
                 intDivider = InStr(szImportLine, ":::")
                 ' A line without ":::" gives a divider of 0 and a negative length here. That
                 ' raises an error and jumps to ImportErr, leaving the lists with only the lines
-                ' read so far. A line that starts with ":::" gives an empty find entry.
+                ' read so far. A line that starts with ":::" is refused the same way, as the Add
+                ' dialog refuses an empty find: an empty find value makes String.Replace raise.
+                If intDivider = 1 Then Err.Raise(5, , "Empty find value: " & szImportLine)
                 lbAdvancedFind.Items.Add(szImportLine.Substring(0, intDivider - 1))
                 ' InStr is 1-based and Substring is 0-based. For "abc:::xyz" the divider is at 4,
                 ' so the find part is Substring(0, 3) = "abc". The replace part starts at index 6
@@ -836,10 +838,9 @@ Finish:
         Dim lngLineCount As Long
         Dim szFindString, szSourceLine, szModifiedLine, szStatus As String
         Dim szOutputFilePath, szCurrentFilePath As String
-        ' Filled from the text after the last dot. InStrRev gives the 1-based position of that
-        ' dot, and used as a 0-based Substring start it skips the dot itself. For "C:\d\in.csv"
-        ' the dot is at 8 and the extension is "csv". The base is the first 11 - 3 - 1 = 7
-        ' characters, "C:\d\in", so the output name is "C:\d\in_MOD.csv" before numbering.
+        ' The extension with its dot, or "" when the file name has none. For "C:\d\in.csv" it is
+        ' ".csv" and the base is the first 11 - 4 = 7 characters, "C:\d\in", so the output name is
+        ' "C:\d\in_MOD.csv" before numbering; "C:\d\in" gives "C:\d\in_MOD".
         Dim szFileExtension As String
         Dim szReplaceString As String
         Dim szCurrentDirectory As String
@@ -858,12 +859,12 @@ Finish:
         'Get the file path where the user has specified the file is
         szCurrentFilePath = ofdInputFile.FileName
         'Get the file extension so the proper file extension will be appended to the new file
-        szFileExtension = szCurrentFilePath.Substring(InStrRev((szCurrentFilePath), ".", , CompareMethod.Binary))
+        szFileExtension = System.IO.Path.GetExtension(szCurrentFilePath)
 
         'Get the current directory, this is where the new file will be created
         szCurrentDirectory = GetDirectoryFromPath(szCurrentFilePath)
         'Get the proper file name for the new file
-        szOutputFilePath = GetNextFileName(szCurrentFilePath.Substring(0, szCurrentFilePath.Length - szFileExtension.Length - 1) & "_MOD." & szFileExtension)
+        szOutputFilePath = GetNextFileName(szCurrentFilePath.Substring(0, szCurrentFilePath.Length - szFileExtension.Length) & "_MOD" & szFileExtension)
         'Use a temporary output file to ensure a proper file is output in case
         'something happens to the program before it is finished
         Dim szTempOutputFilePath As String = szCurrentDirectory & "FlatFileModifier.tmp"
@@ -1052,11 +1053,18 @@ Finish:
 
         End If
 
-        ' Both files must be closed before the temp file is renamed below. A cancelled run also
-        ' reaches this point. The output then holds only the lines processed before the cancel,
-        ' and the success message still shows.
+        ' Both files must be closed before the temp file is renamed below. A run cancelled in its
+        ' analysis or here holds only part of the file, so its temp file is deleted and nothing is
+        ' renamed, reported as modified or loaded.
         FileClose(1)
         FileClose(2)
+        If bAnalysisCancel Then
+            KillFile(szTempOutputFilePath)
+            UpdateStatus("Processing Cancelled")
+            EnableFormControls()
+            btAnaysisCancel.Enabled = False
+            Exit Function
+        End If
 
         'Rename the temporary output file to the output file so it will not be overwritten until it is finished
         Rename(szTempOutputFilePath, szOutputFilePath)
@@ -1094,12 +1102,12 @@ Finish:
         'Get the file path where the user has specified the file is
         szCurrentFilePath = ofdInputFile.FileName
         'Get the file extension so the proper file extension will be appended to the new file
-        szFileExtension = szCurrentFilePath.Substring(InStrRev((szCurrentFilePath), ".", , CompareMethod.Binary))
+        szFileExtension = System.IO.Path.GetExtension(szCurrentFilePath)
 
         'Get the current directory, this is where the new file will be created
         szCurrentDirectory = GetDirectoryFromPath(szCurrentFilePath)
         'Get the proper file name for the new file
-        szOutputFilePath = GetNextFileName(szCurrentFilePath.Substring(0, szCurrentFilePath.Length - szFileExtension.Length - 1) & "_MOD." & szFileExtension)
+        szOutputFilePath = GetNextFileName(szCurrentFilePath.Substring(0, szCurrentFilePath.Length - szFileExtension.Length) & "_MOD" & szFileExtension)
         'Use a temporary output file to ensure a proper file is output in case
         'something happens to the program before it is finished
         Dim szTempOutputFilePath As String = szCurrentDirectory & "FlatFileModifier.tmp"
@@ -1338,6 +1346,14 @@ Finish:
 
         FileClose(1)
         FileClose(2)
+        ' A cancelled run is dropped as in SimpleModify.
+        If bAnalysisCancel Then
+            KillFile(szTempOutputFilePath)
+            UpdateStatus("Processing Cancelled")
+            EnableFormControls()
+            btAnaysisCancel.Enabled = False
+            Exit Function
+        End If
 
         'Rename the temporary output file to the output file so it will not be overwritten until it is finished
         Rename(szTempOutputFilePath, szOutputFilePath)
@@ -1373,12 +1389,12 @@ Finish:
         'Get the file path where the user has specified the file is
         szCurrentFilePath = ofdInputFile.FileName
         'Get the file extension so the proper file extension will be appended to the new file
-        szFileExtension = szCurrentFilePath.Substring(InStrRev((szCurrentFilePath), ".", , CompareMethod.Binary))
+        szFileExtension = System.IO.Path.GetExtension(szCurrentFilePath)
 
         'Get the current directory, this is where the new file will be created
         szCurrentDirectory = GetDirectoryFromPath(szCurrentFilePath)
         'Get the proper file name for the new file
-        szOutputFilePath = GetNextFileName(szCurrentFilePath.Substring(0, szCurrentFilePath.Length - szFileExtension.Length - 1) & "_MOD." & szFileExtension)
+        szOutputFilePath = GetNextFileName(szCurrentFilePath.Substring(0, szCurrentFilePath.Length - szFileExtension.Length) & "_MOD" & szFileExtension)
         'Use a temporary output file to ensure a proper file is output in case
         'something happens to the program before it is finished
         Dim szTempOutputFilePath As String = szCurrentDirectory & "FlatFileModifier.tmp"
@@ -1473,6 +1489,14 @@ Finish:
 
         FileClose(1)
         FileClose(2)
+        ' A cancelled run is dropped as in SimpleModify.
+        If bAnalysisCancel Then
+            KillFile(szTempOutputFilePath)
+            UpdateStatus("Processing Cancelled")
+            EnableFormControls()
+            btAnaysisCancel.Enabled = False
+            Exit Function
+        End If
 
         'Rename the temporary output file to the output file so it will not be overwritten until it is finished
         Rename(szTempOutputFilePath, szOutputFilePath)

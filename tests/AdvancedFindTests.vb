@@ -69,15 +69,18 @@ Public Class AdvancedFindTests
     End Sub
 
     <Fact>
-    Public Sub ImportOfLineWithoutDividerShowsImportError()
+    Public Sub ImportOfLineWithoutDividerOrWithEmptyFindShowsImportError()
         Dim list = IO.Path.Combine(IO.Path.GetDirectoryName(NewInput()), "criteria.txt")
-        IO.File.WriteAllLines(list, {"a:::1", "no divider"})
         Ui.Run(Sub(main)
                    main.TabControl1.SelectedTab = main.tabAdvanced
-                   Expect(PickFile(list), Ok())
-                   main.btAdvancedImport.PerformClick()
+                   For Each bad In {"no divider", ":::x"}
+                       IO.File.WriteAllLines(list, {"a:::1", bad})
+                       Expect(PickFile(list), Ok())
+                       main.btAdvancedImport.PerformClick()
+                       Assert.Equal({"a=1"}, Pairs(main))
+                   Next
                End Sub)
-        Assert.StartsWith("Import Error: ", Messages(0))
+        Assert.All(Messages, Sub(m) Assert.StartsWith("Import Error: ", m))
     End Sub
 
     <Fact>

@@ -58,6 +58,21 @@ Public Class InputAndStatisticsTests
     End Sub
 
     <Fact>
+    Public Sub EmptyFileIsAnalyzedAndModified()
+        Dim input = NewInput()
+        Ui.Run(Sub(main)
+                   main.txtInputFile.Text = input
+                   main.btAnalyze.PerformClick()
+                   Assert.Equal("0 B", main.txtInfoFileSize.Text)
+                   Assert.True(main.btAnalyze.Enabled)
+                   main.cbLoadAndPreview.Checked = False
+                   main.txtSimpleFind.Text = "a"
+                   Execute(main, input)
+               End Sub)
+        Assert.Empty(Output(input))
+    End Sub
+
+    <Fact>
     Public Sub PreviewFileShowsFirstRowsNumberedFromButtonAndMenu()
         Dim input = NewInput("a", "b")
         Dim fromButton As String = Nothing, fromMenu As String = Nothing
@@ -85,13 +100,17 @@ Public Class InputAndStatisticsTests
                                       p.cbRowNumbers.Checked = False
                                       p.btRefreshPreview.PerformClick()
                                       plain = Rows(p.txtPreview.Text)
-                                      p.txtRowCount.Text = "two"
-                                      p.btRefreshPreview.PerformClick()
-                                  End Sub), Ok())
+                                      For Each bad In {"two", "-5", "3000000000"}
+                                          p.txtRowCount.Text = bad
+                                          p.btRefreshPreview.PerformClick()
+                                      Next
+                                      Assert.True(p.btRefreshPreview.Enabled)
+                                  End Sub), Ok(), Ok(), Ok())
                    main.btPreviewFile.PerformClick()
                End Sub)
         Assert.Equal("1:  a|2:  b|", numbered)
         Assert.Equal("a|b|", plain)
-        Assert.Contains("Please specify a valid number of rows to display", Messages(0))
+        Assert.Equal(3, Messages.Count)
+        Assert.All(Messages, Sub(m) Assert.Contains("Please specify a valid number of rows to display", m))
     End Sub
 End Class

@@ -63,4 +63,46 @@ Public Class SimpleFindTests
         Assert.Contains("Please enter a search string and try again.", Messages(0))
         Assert.Equal({"in.csv"}, IO.Directory.GetFiles(IO.Path.GetDirectoryName(input)).Select(AddressOf IO.Path.GetFileName))
     End Sub
+
+    <Fact>
+    Public Sub FileWithoutExtensionGetsModNameFromEachTab()
+        Dim input = IO.Path.ChangeExtension(NewInput("h", "a-b"), Nothing)
+        IO.File.Copy(input & ".csv", input)
+        Ui.Run(Sub(main)
+                   main.cbLoadAndPreview.Checked = False
+                   main.txtSimpleFind.Text = "-"
+                   main.lbAdvancedFind.Items.Add("a")
+                   main.lbAdvancedReplace.Items.Add("A")
+                   main.txtInputFile.Text = input
+                   main.nudHeaderRows.Value = 1
+                   main.txtReplaceHeader.Text = "ID"
+                   For Each page In {main.tabSimple, main.tabAdvanced, main.tabHeader}
+                       main.TabControl1.SelectedTab = page
+                       Execute(main, input)
+                   Next
+               End Sub)
+        Assert.Equal({"h", "ab"}, IO.File.ReadAllLines(input & "_MOD"))
+        Assert.Equal({"h", "A-b"}, IO.File.ReadAllLines(input & "_MOD_1"))
+        Assert.Equal({"ID", "a-b"}, IO.File.ReadAllLines(input & "_MOD_2"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelWhileProcessingWritesNothingAndReportsNoSuccess()
+        Dim input = NewInput(Enumerable.Repeat("a-b", 5000).ToArray())
+        Dim cancel As New Timer With {.Interval = 1}
+        Ui.Run(Sub(main)
+                   AddHandler cancel.Tick, Sub()
+                                               If main.txtStatus.Text = "Processing File" Then cancel.Stop() : main.btAnaysisCancel.PerformClick()
+                                           End Sub
+                   main.txtSimpleFind.Text = "-"
+                   main.txtInputFile.Text = input
+                   cancel.Start()
+                   main.btSimpleExecute.PerformClick()
+                   Assert.Equal(input, main.txtInputFile.Text)
+                   Assert.True(main.btAnalyze.Enabled)
+               End Sub)
+        Assert.False(cancel.Enabled)
+        Assert.Equal({"in.csv"}, IO.Directory.GetFiles(IO.Path.GetDirectoryName(input)).Select(AddressOf IO.Path.GetFileName))
+        Assert.False(IO.File.Exists("FlatFileModifier.tmp"))
+    End Sub
 End Class
