@@ -87,21 +87,18 @@ Public Class SimpleFindTests
     End Sub
 
     <Fact>
-    Public Sub CancelWhileProcessingWritesNothingAndReportsNoSuccess()
-        Dim input = NewInput(Enumerable.Repeat("a-b", 5000).ToArray())
-        Dim cancel As New Timer With {.Interval = 1}
+    Public Sub CancelDuringItsAnalysisWritesNothingAndReportsNoSuccess()
+        Dim input = NewInput("a-b", "c")
         Ui.Run(Sub(main)
-                   AddHandler cancel.Tick, Sub()
-                                               If main.txtStatus.Text = "Processing File" Then cancel.Stop() : main.btAnaysisCancel.PerformClick()
-                                           End Sub
+                   AddHandler main.txtStatus.TextChanged, Sub()
+                                                              If main.txtStatus.Text = "Analyzing File, Please Wait" Then main.btAnaysisCancel.PerformClick()
+                                                          End Sub
                    main.txtSimpleFind.Text = "-"
                    main.txtInputFile.Text = input
-                   cancel.Start()
                    main.btSimpleExecute.PerformClick()
                    Assert.Equal(input, main.txtInputFile.Text)
                    Assert.True(main.btAnalyze.Enabled)
                End Sub)
-        Assert.False(cancel.Enabled)
         Assert.Equal({"in.csv"}, IO.Directory.GetFiles(IO.Path.GetDirectoryName(input)).Select(AddressOf IO.Path.GetFileName))
         Assert.False(IO.File.Exists("FlatFileModifier.tmp"))
     End Sub
