@@ -461,7 +461,7 @@ LogErr:
             ' progress maximum below.
             If bAnalysisCancel = False Then
                 'Display the row count
-                txtInfoRowCount.Text = Format(lngRowCount, "#,###")
+                txtInfoRowCount.Text = Format(lngRowCount, "#,##0")
                 'Display the file name
                 txtInfoFileName.Text = FInfo.Name()
 

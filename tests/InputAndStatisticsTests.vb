@@ -64,6 +64,7 @@ Public Class InputAndStatisticsTests
                    main.txtInputFile.Text = input
                    main.btAnalyze.PerformClick()
                    Assert.Equal("0 B", main.txtInfoFileSize.Text)
+                   Assert.Equal("0", main.txtInfoRowCount.Text)
                    Assert.True(main.btAnalyze.Enabled)
                    main.cbLoadAndPreview.Checked = False
                    main.txtSimpleFind.Text = "a"
