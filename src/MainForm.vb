@@ -662,6 +662,16 @@ CreateErr:
         End If
 
     End Function
+    ''' <summary>
+    ''' Ends a modification cancelled in its analysis or processing: the partial temp file is
+    ''' deleted and the form enabled again, with nothing renamed, reported as modified or loaded.
+    ''' </summary>
+    Function DiscardCancelledModification(ByVal szTempOutputFilePath As String)
+        KillFile(szTempOutputFilePath)
+        UpdateStatus("Processing Cancelled")
+        EnableFormControls()
+        btAnaysisCancel.Enabled = False
+    End Function
 #End Region
 #Region "Advanced Find List Management"
     Function AdvancedExport()
@@ -1054,15 +1064,11 @@ Finish:
         End If
 
         ' Both files must be closed before the temp file is renamed below. A run cancelled in its
-        ' analysis or here holds only part of the file, so its temp file is deleted and nothing is
-        ' renamed, reported as modified or loaded.
+        ' analysis or here holds only part of the file and is discarded.
         FileClose(1)
         FileClose(2)
         If bAnalysisCancel Then
-            KillFile(szTempOutputFilePath)
-            UpdateStatus("Processing Cancelled")
-            EnableFormControls()
-            btAnaysisCancel.Enabled = False
+            DiscardCancelledModification(szTempOutputFilePath)
             Exit Function
         End If
 
@@ -1346,12 +1352,8 @@ Finish:
 
         FileClose(1)
         FileClose(2)
-        ' A cancelled run is dropped as in SimpleModify.
         If bAnalysisCancel Then
-            KillFile(szTempOutputFilePath)
-            UpdateStatus("Processing Cancelled")
-            EnableFormControls()
-            btAnaysisCancel.Enabled = False
+            DiscardCancelledModification(szTempOutputFilePath)
             Exit Function
         End If
 
@@ -1489,12 +1491,8 @@ Finish:
 
         FileClose(1)
         FileClose(2)
-        ' A cancelled run is dropped as in SimpleModify.
         If bAnalysisCancel Then
-            KillFile(szTempOutputFilePath)
-            UpdateStatus("Processing Cancelled")
-            EnableFormControls()
-            btAnaysisCancel.Enabled = False
+            DiscardCancelledModification(szTempOutputFilePath)
             Exit Function
         End If
 
