@@ -28,7 +28,7 @@ Public Class MainForm
         ' tray icon through ShutdownApplication first.
         ExitApplication()
     End Sub
-    Private Sub bt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBrowse.Click
+    Private Sub btBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btBrowse.Click
         BrowseForFile()
     End Sub
     Private Sub txtInputFile_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInputFile.KeyPress
