@@ -698,7 +698,6 @@ CreateErr:
     End Function
     Function AdvancedImport()
         Dim szImportLine As String
-        Dim lngRow As Integer = 0
         Dim intDivider As Integer
         On Error GoTo ImportErr
         ofdAdvancedImport.FileName = "*.txt"
@@ -726,7 +725,6 @@ CreateErr:
                 ' with length 9 - 6 = 3, giving "xyz". Only the first ":::" splits the line; any
                 ' later one stays in the replace text.
                 lbAdvancedReplace.Items.Add(szImportLine.Substring(intDivider + 2, szImportLine.Length - (intDivider + 2)))
-                lngRow = lngRow + 1
             End While
             ofdAdvancedImport.FileName = "*.txt"
         End If
@@ -846,7 +844,7 @@ Finish:
     Function SimpleModify()
         Dim lngFindPosition As Integer
         Dim lngLineCount As Long
-        Dim szFindString, szSourceLine, szModifiedLine, szStatus As String
+        Dim szFindString, szSourceLine, szModifiedLine As String
         Dim szOutputFilePath, szCurrentFilePath As String
         ' The extension with its dot, or "" when the file name has none. For "C:\d\in.csv" it is
         ' ".csv" and the base is the first 11 - 4 = 7 characters, "C:\d\in", so the output name is
@@ -880,7 +878,6 @@ Finish:
         Dim szTempOutputFilePath As String = szCurrentDirectory & "FlatFileModifier.tmp"
 
         'Initialize variables
-        szStatus = ""
         szModifiedLine = ""
         lngLineCount = 1
         'Ensure the analysis cancel flag is set to false
@@ -1091,7 +1088,7 @@ Finish:
         Dim lngFindPosition As Integer
         Dim intPosition As Integer
         Dim lngLineCount As Long
-        Dim szFindString, szSourceLine, szModifiedLine, szStatus, szReplaceString As String
+        Dim szSourceLine, szModifiedLine As String
         Dim szOutputFilePath, szCurrentFilePath As String
         Dim szFileExtension As String
         Dim szCurrentDirectory As String
@@ -1119,17 +1116,10 @@ Finish:
         Dim szTempOutputFilePath As String = szCurrentDirectory & "FlatFileModifier.tmp"
 
         'Initialize variables
-        szStatus = ""
         szModifiedLine = ""
         lngLineCount = 1
         'Ensure the analysis cancel flag is set to false
         bAnalysisCancel = False
-
-        'Get the string that will be replaced
-        szFindString = txtSimpleFind.Text()
-
-        'Get the string that will replace the replace string
-        szReplaceString = txtSimpleReplaceWith.Text
 
         ' This always runs for the same reason as in SimpleModify: the refresh above cleared the
         ' flag.
@@ -1379,7 +1369,7 @@ Finish:
     ''' <remarks></remarks>
     Function RemoveHeader()
         Dim lngLineCount As Long
-        Dim szSourceLine, szModifiedLine, szStatus As String
+        Dim szSourceLine As String
         Dim szOutputFilePath, szCurrentFilePath As String
         Dim szFileExtension As String
         Dim szCurrentDirectory As String
@@ -1402,8 +1392,6 @@ Finish:
         Dim szTempOutputFilePath As String = szCurrentDirectory & "FlatFileModifier.tmp"
 
         'Initialize variables
-        szStatus = ""
-        szModifiedLine = ""
         lngLineCount = 1
         'Ensure the analysis cancel flag is set to false
         bAnalysisCancel = False
